@@ -16,10 +16,8 @@ Public Class Form1
 
             End Try
             ' Advancing after a failed load skips files that are not pictures.
-            g += 1
+            g = (g + 1) Mod Файлы.Length
         Else
-            ' Past the last file this tick only rewinds, so the last picture stays up an extra
-            ' interval.
             g = 0
         End If
     End Sub

@@ -91,4 +91,15 @@ Public Class Form1Tests
             Assert.Contains(3, shown.Skip(4))
         End Using
     End Sub
+
+    <Fact>
+    Public Sub SlideShowStartsAgainRightAfterTheLastPicture()
+        Using f As New Form1
+            f.Show()
+            ChooseFolder(f, NewFolder(2, 3), "OK")
+            Dim first = Tick(f), second = Tick(f)
+            Assert.Equal({first, second, first, second}, {first, second, Tick(f), Tick(f)})
+            Assert.NotEqual(first, second)
+        End Using
+    End Sub
 End Class

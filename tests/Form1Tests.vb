@@ -1,4 +1,6 @@
 Public Class Form1Tests
+    Private Shared ReadOnly Hidden As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+
     Private Shared Function NewFolder(ParamArray widths() As Integer) As String
         Dim path = System.IO.Path.Combine(System.IO.Path.GetTempPath(), Guid.NewGuid().ToString())
         Directory.CreateDirectory(path)
@@ -36,16 +38,15 @@ Public Class Form1Tests
     End Sub
 
     Private Shared Function Tick(f As Form1) As Integer
-        GetType(Timer).GetMethod("OnTick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.Timer1, {EventArgs.Empty})
+        GetType(Timer).GetMethod("OnTick", Hidden).Invoke(f.Timer1, {EventArgs.Empty})
         Return If(f.PictureBox1.Image Is Nothing, 0, f.PictureBox1.Image.Width)
     End Function
 
     <Fact>
     Public Sub StartOpensTheMainWindow()
         Dim app As New Global.WindowsApplication1.My.MyApplication
-        Dim flags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
-        app.GetType().GetMethod("OnCreateMainForm", flags).Invoke(app, Nothing)
-        Using f As Form1 = app.GetType().GetProperty("MainForm", flags).GetValue(app)
+        app.GetType().GetMethod("OnCreateMainForm", Hidden).Invoke(app, Nothing)
+        Using f As Form1 = app.GetType().GetProperty("MainForm", Hidden).GetValue(app)
             f.Show()
             Assert.Equal("Показ слайдов", f.Text)
             Assert.Equal("800", f.ComboBox1.SelectedItem)

@@ -11,7 +11,9 @@ Public Class Form1
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         If g < Файлы.Length Then
             Try
+                Dim Прежняя = PictureBox1.Image
                 PictureBox1.Image = Image.FromFile(Файлы(g))
+                If Прежняя IsNot Nothing Then Прежняя.Dispose()
             Catch ex As Exception
 
             End Try

@@ -98,9 +98,11 @@ Public Class Form1Tests
         Using f As New Form1
             f.Show()
             ChooseFolder(f, NewFolder(2, 3), "OK")
-            Dim first = Tick(f), second = Tick(f)
+            Dim first = Tick(f), shown = f.PictureBox1.Image, second = Tick(f)
             Assert.Equal({first, second, first, second}, {first, second, Tick(f), Tick(f)})
             Assert.NotEqual(first, second)
+            ' The picture that was replaced is released.
+            Assert.Throws(Of ArgumentException)(Function() shown.Width)
         End Using
     End Sub
 End Class

@@ -1,6 +1,6 @@
 Public Class Form1
     Dim Файлы() As String
-    Dim g As Integer = 0
+    Dim Номер As Integer = 0
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         MinimizeBox = False
         MaximizeBox = False
@@ -9,18 +9,18 @@ Public Class Form1
         Text = "Показ слайдов"
     End Sub
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
-        If g < Файлы.Length Then
+        If Номер < Файлы.Length Then
             Try
                 Dim Прежняя = PictureBox1.Image
-                PictureBox1.Image = Image.FromFile(Файлы(g))
+                PictureBox1.Image = Image.FromFile(Файлы(Номер))
                 If Прежняя IsNot Nothing Then Прежняя.Dispose()
             Catch ex As Exception
 
             End Try
             ' Advancing after a failed load skips files that are not pictures.
-            g = (g + 1) Mod Файлы.Length
+            Номер = (Номер + 1) Mod Файлы.Length
         Else
-            g = 0
+            Номер = 0
         End If
     End Sub
     Private Sub ItemPath_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ItemPath.Click

@@ -26,7 +26,7 @@ Public Class Form1
     Private Sub ItemPath_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ItemPath.Click
         Select Case FolderBrowserDialog1.ShowDialog
 
-            Case (DialogResult.Cancel)
+            Case DialogResult.Cancel
                 Return
         End Select
         Файлы = System.IO.Directory.GetFiles(FolderBrowserDialog1.SelectedPath)
